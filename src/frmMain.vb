@@ -187,7 +187,7 @@ Public Class frmMain
         If intUserComplet = 0 Then Me.Text = Me.Text & " - 試用中"
 
         'マニュアルファイルが存在するか？
-        mnuHelpManual.Enabled = System.IO.File.Exists(Get_AppPath() & "\manual.pdf")
+        mnuHelpManual.Enabled = System.IO.File.Exists(Get_AppPath2() & "\manual.pdf")
 
         'データベースより参照共通情報取得
         intRtn = Get_Sys()
