@@ -94,8 +94,13 @@ Public Class frmDataEdit
                                strNowDrugFileName, blnNewData)
 
         If retInt1 = 0 Then
-            retInt2 = Put_ImageData(strNowDrugCode, strNowDrugImageType, strNowDrugImage64, _
-                                    blnNewImageData)
+            ' With no picture no image row is written, so an empty row never makes the next save
+            ' insert a second one.
+            retInt2 = 0
+            If strNowDrugImage64.Length > 0 Then
+                retInt2 = Put_ImageData(strNowDrugCode, strNowDrugImageType, strNowDrugImage64, _
+                                        blnNewImageData)
+            End If
             ' Details and picture are committed together only when both writes return 0. A failed
             ' picture write rolls back the detail write too.
             If retInt2 = 0 Then
@@ -105,6 +110,8 @@ Public Class frmDataEdit
                 NpgsqlTran.Rollback()
                 IntRtn = 1
             End If
+        Else
+            IntRtn = 1
         End If
         'ORCA DB Close
         retInt1 = Close_ORCA_DB_Tran()

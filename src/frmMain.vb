@@ -43,15 +43,15 @@ Public Class frmMain
         strNowDrugImageType = dgv.Rows(i).Cells(9).Value.ToString
         dgv = Nothing
 
-        ' An empty image string marks the image as new. Effect and caution both empty marks the
-        ' text record as new.
+        ' An empty image string marks the image as new. Every text field empty marks the text
+        ' record as new.
         blnNewData = False
         blnNewImageData = False
         If strNowDrugImage64.Length = 0 Then
             blnNewImageData = True
         End If
 
-        If strNowDrugKono.Length = 0 AndAlso strNowDrugCaution.Length = 0 Then
+        If (strNowDrugKono & strNowDrugCaution & strNowDrugColor & strNowDrugType & strNowDrugKigo & strNowDrugFileName).Length = 0 Then
             blnNewData = True
         End If
 
