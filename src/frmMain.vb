@@ -131,7 +131,7 @@ Public Class frmMain
         ' mark are combined with AND only when no code is entered.
         If txtDrugCode.Text.Length > 0 Then
             ' Single quotes are doubled so the input stays inside the SQL string literal.
-            strWSQL = " AND srycd='" & txtDrugCode.Text.Replace("'", "''") & "'"
+            strWSQL = " AND tbl_tensu.srycd='" & txtDrugCode.Text.Replace("'", "''") & "'"
         Else
             If txtDrugName.Text.Length > 0 Then
                 ' With "含む" unchecked, the name must start with the text. With it checked, the
