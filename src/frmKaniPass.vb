@@ -75,7 +75,11 @@ Public Class frmKaniPass
 
     Private Sub lnkMember_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkMember.LinkClicked
         '会員ページ
-        System.Diagnostics.Process.Start(strMemberHP)
+        Try
+            System.Diagnostics.Process.Start(strMemberHP)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
     End Sub
 
     ''' <summary>

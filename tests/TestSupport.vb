@@ -218,23 +218,10 @@ Friend Module Db
         End Get
     End Property
 
-    Private Function Open() As NpgsqlConnection
-        Dim cn As New NpgsqlConnection("Host=127.0.0.1;Port=5432;Database=orca;Username=orca;Password=" & Password)
-        cn.Open()
-        Return cn
-    End Function
-
-    Friend Function Exec(ByVal strSQL As String, ByVal ParamArray values() As Object) As Integer
-        Using cn As NpgsqlConnection = Open(), cmd As New NpgsqlCommand(strSQL, cn)
-            For i As Integer = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("p" & i, values(i))
-            Next
-            Return cmd.ExecuteNonQuery()
-        End Using
-    End Function
-
+    ''' <summary>Runs strSQL with @p0, @p1 ... bound to values; the first column of the first row.</summary>
     Friend Function Value(ByVal strSQL As String, ByVal ParamArray values() As Object) As String
-        Using cn As NpgsqlConnection = Open(), cmd As New NpgsqlCommand(strSQL, cn)
+        Using cn As New NpgsqlConnection("Host=127.0.0.1;Port=5432;Database=orca;Username=orca;Password=" & Password), cmd As New NpgsqlCommand(strSQL, cn)
+            cn.Open()
             For i As Integer = 0 To values.Length - 1
                 cmd.Parameters.AddWithValue("p" & i, values(i))
             Next
@@ -249,14 +236,14 @@ Friend Module Db
     ''' </summary>
     Friend Sub AddDrug(ByVal strCode As String, ByVal strName As String, Optional ByVal strEffect As String = Nothing, Optional ByVal strImage64 As String = Nothing)
         RemoveDrug(strCode)
-        Exec("INSERT INTO tbl_tensu (hospnum, srycd, name, kananame, taniname, yukoedymd) VALUES (1, @p0, @p1, @p2, '錠', '99999999')", strCode, strName, "テスト" & strName)
-        If strEffect IsNot Nothing Then Exec("INSERT INTO tbl_yakujyo (hospnum, teknum, srycd, effect, color, shape, mark, caution, photo) VALUES (1, 1, @p0, @p1, '白色', '円形', 'T1', '', '')", strCode, strEffect)
-        If strImage64 IsNot Nothing Then Exec("INSERT INTO tbl_med_image (hospnum, srycd, imagekbn, imagedata) VALUES (1, @p0, '1', @p1)", strCode, strImage64)
+        Value("INSERT INTO tbl_tensu (hospnum, srycd, name, kananame, taniname, yukoedymd) VALUES (1, @p0, @p1, @p2, '錠', '99999999')", strCode, strName, "テスト" & strName)
+        If strEffect IsNot Nothing Then Value("INSERT INTO tbl_yakujyo (hospnum, teknum, srycd, effect, color, shape, mark, caution, photo) VALUES (1, 1, @p0, @p1, '白色', '円形', 'T1', '', '')", strCode, strEffect)
+        If strImage64 IsNot Nothing Then Value("INSERT INTO tbl_med_image (hospnum, srycd, imagekbn, imagedata) VALUES (1, @p0, '1', @p1)", strCode, strImage64)
     End Sub
 
     Friend Sub RemoveDrug(ByVal strCode As String)
         For Each strTable As String In {"tbl_med_image", "tbl_yakujyo", "tbl_tensu"}
-            Exec("DELETE FROM " & strTable & " WHERE srycd = @p0", strCode)
+            Value("DELETE FROM " & strTable & " WHERE srycd = @p0", strCode)
         Next
     End Sub
 

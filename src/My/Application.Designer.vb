@@ -4,7 +4,6 @@ Option Explicit On
 
 Namespace My
 
-    'メモ: このファイルは自動生成されます。直接変更しないでください。
     Partial Friend Class MyApplication
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
