@@ -118,9 +118,7 @@ Module basORCA_DrugInfo_Edit
                 strSQLc = ""
             Else
                 strSQLa = "UPDATE tbl_yakujyo"
-                ' This UPDATE leaves the photo column untouched; only the INSERT writes
-                ' strWFileName.
-                strSQLb = " SET effect='" & SqlText(strWKono) & "',color='" & SqlText(strWColor) & "',shape='" & SqlText(strWType) & "',mark='" & SqlText(strWKigo) & "',caution='" & SqlText(strWCaution) & "',opid='garrolio',creymd='" & Date.Today.ToString("yyyyMMdd") & "',upymd='" & Date.Today.ToString("yyyyMMdd") & "',uphms='" & Date.Now.ToString("HHmmss") & "'"
+                strSQLb = " SET effect='" & SqlText(strWKono) & "',color='" & SqlText(strWColor) & "',shape='" & SqlText(strWType) & "',mark='" & SqlText(strWKigo) & "',caution='" & SqlText(strWCaution) & "',photo='" & SqlText(strWFileName) & "',opid='garrolio',creymd='" & Date.Today.ToString("yyyyMMdd") & "',upymd='" & Date.Today.ToString("yyyyMMdd") & "',uphms='" & Date.Now.ToString("HHmmss") & "'"
                 strSQLc = " WHERE srycd='" & SqlText(strWCode) & "'"
             End If
             intRtn = basNpgsql.Execute_QueryNpgSQL2(strSQLa & strSQLb & strSQLc, 0)

@@ -90,6 +90,7 @@ Public Class frmIkkatuImage
                     If byteImage.Length > 500000 Then
                         MessageBox.Show(strFolder & " は、画像のデータサイズが大き過ぎます。", "画像サイズ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         strMsg = "画像サイズエラー 未処理"
+                        lbName.Text = ""
                     Else
                         ' This must run before the prompt, because it fills lbName and shows the
                         ' old image in pictDrug2. Only 0 means an existing image row was found.

@@ -111,6 +111,7 @@ Public Class BulkTests
         Db.AddDrug("690000021", "テスト薬オー", "効能", strOld)
         Db.AddDrug("690000022", "テスト薬ピー", "効能", strOld)
         Dim dicResults As Dictionary(Of String, String) = Nothing
+        Dim strLargeName As String = Nothing
         Try
             Ui.Run(Sub()
                        StoreOrcaSettings()
@@ -120,11 +121,16 @@ Public Class BulkTests
                                p.txtForder.Text = strFolder
                                p.cmdStart.PerformClick()
                                dicResults = Results(p.dgvData)
+                               strLargeName = p.dgvData.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString = "690000022").Cells(1).Value.ToString
                                p.cmdOut.PerformClick()
                                p.cmdClose.PerformClick()
                            End Sub,
                            Sub(d) Reply(d, DialogResult.Yes),
-                           Sub(d) Reply(d, DialogResult.OK),
+                           Sub(d)
+                               ' Whatever the file order, the name left from a previous file must not reach the too-large row.
+                               Application.OpenForms.OfType(Of frmIkkatuImage).Single.lbName.Text = "前のファイルの薬"
+                               Reply(d, DialogResult.OK)
+                           End Sub,
                            Sub(d) Reply(d, DialogResult.OK),
                            Sub(d) ChooseFile(d, strCsv),
                            Sub(d) Reply(d, DialogResult.OK))
@@ -138,6 +144,7 @@ Public Class BulkTests
             Assert.Equal("正常終了", dicResults("690000021"))
             Assert.Equal("旧画像なし 未処理", dicResults("999999998"))
             Assert.Equal("画像サイズエラー 未処理", dicResults("690000022"))
+            Assert.Equal("", strLargeName)
             Assert.NotEqual(strOld, Db.Value("SELECT imagedata FROM tbl_med_image WHERE srycd = @p0", "690000021"))
             Assert.Equal(strOld, Db.Value("SELECT imagedata FROM tbl_med_image WHERE srycd = @p0", "690000022"))
             Assert.Equal(4, ReadCsv(strCsv).Count)

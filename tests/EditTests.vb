@@ -132,7 +132,7 @@ Public Class EditTests
             Assert.Equal(-1, Put_DrugData("690000003", "重複", "", "", "", "", "", True))
             Close_ORCA_DB_Tran()
 
-            Assert.Equal("1|更新'後|a.jpg", Db.Value("SELECT count(*) || '|' || max(effect) || '|' || max(photo) FROM tbl_yakujyo WHERE srycd = @p0", "690000003"))
+            Assert.Equal("1|更新'後|b.jpg", Db.Value("SELECT count(*) || '|' || max(effect) || '|' || max(photo) FROM tbl_yakujyo WHERE srycd = @p0", "690000003"))
             Assert.Equal("1|3|REVG", Db.Value("SELECT count(*) || '|' || max(imagekbn) || '|' || max(imagedata) FROM tbl_med_image WHERE srycd = @p0", "690000003"))
         Finally
             NpgsqlConn.Close()
