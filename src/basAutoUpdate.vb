@@ -24,7 +24,8 @@ Module basAutoUpdate
                     If intRet = 0 Then
                         '更新プログラムのダウンロード終了後、自動的に再起動する
                         Application.Restart()   '再起動
-
+                    Else
+                        intRtn = 1
                     End If
                 End If
             Else
@@ -32,6 +33,7 @@ Module basAutoUpdate
                 intRtn = 0
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             intRtn = 1
         End Try
 
@@ -66,9 +68,11 @@ Module basAutoUpdate
             wc.Dispose()
 
             ret1 = Receive_Web_Msg.IndexOf("Ver-", 0)
-            If ret1 <> 0 Then
+            If ret1 >= 0 Then
                 ret2 = Receive_Web_Msg.IndexOf(" は", ret1)
                 Receive_Version = Receive_Web_Msg.Substring(ret1, ret2 - ret1)
+            Else
+                Throw New FormatException("更新情報にバージョンがありません。")
             End If
 
             If Receive_Version <> App_Version Then
@@ -78,7 +82,8 @@ Module basAutoUpdate
                 Ret = False
             End If
         Catch ex As Exception
-            Ret = False
+            ' A page that can't be read or parsed is reported by the caller, not taken as no update.
+            Throw
         End Try
 
         Return Ret

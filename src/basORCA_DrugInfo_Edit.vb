@@ -17,6 +17,8 @@ Module basORCA_DrugInfo_Edit
     Public strNowDrugFileName As String
     Public strNowDrugImage64 As String
     Public strNowDrugImageType As String
+    ' The hospital of the drug being edited: new rows are written under it, updates reach only it.
+    Public strNowDrugHospnum As String = "1"
     Public blnNewData As Boolean
     Public blnNewImageData As Boolean
 
@@ -109,17 +111,17 @@ Module basORCA_DrugInfo_Edit
         Put_DrugData = 0
         Try
 
-            ' blnWnew picks INSERT for a code with no row yet and UPDATE by srycd otherwise. A
-            ' wrong flag makes the statement target the wrong case.
+            ' blnWnew picks INSERT for a code with no row yet and UPDATE by srycd and hospital
+            ' otherwise. A wrong flag makes the statement target the wrong case.
             If blnWnew = True Then
                 strSQLa = "INSERT INTO tbl_yakujyo (hospnum,teknum,srycd,effect,color,shape,mark,caution,photo,creymd,opid,upymd,uphms)"
                 ' uphms is 24-hour HHmmss, so 2:05:09 pm is stored as 140509.
-                strSQLb = " Values ('1',1,'" & SqlText(strWCode) & "','" & SqlText(strWKono) & "','" & SqlText(strWColor) & "','" & SqlText(strWType) & "','" & SqlText(strWKigo) & "','" & SqlText(strWCaution) & "','" & SqlText(strWFileName) & "','" & Date.Today.ToString("yyyyMMdd") & "','garrolio','" & Date.Today.ToString("yyyyMMdd") & "','" & Date.Now.ToString("HHmmss") & "')"
+                strSQLb = " Values ('" & SqlText(strNowDrugHospnum) & "',1,'" & SqlText(strWCode) & "','" & SqlText(strWKono) & "','" & SqlText(strWColor) & "','" & SqlText(strWType) & "','" & SqlText(strWKigo) & "','" & SqlText(strWCaution) & "','" & SqlText(strWFileName) & "','" & Date.Today.ToString("yyyyMMdd") & "','garrolio','" & Date.Today.ToString("yyyyMMdd") & "','" & Date.Now.ToString("HHmmss") & "')"
                 strSQLc = ""
             Else
                 strSQLa = "UPDATE tbl_yakujyo"
                 strSQLb = " SET effect='" & SqlText(strWKono) & "',color='" & SqlText(strWColor) & "',shape='" & SqlText(strWType) & "',mark='" & SqlText(strWKigo) & "',caution='" & SqlText(strWCaution) & "',photo='" & SqlText(strWFileName) & "',opid='garrolio',creymd='" & Date.Today.ToString("yyyyMMdd") & "',upymd='" & Date.Today.ToString("yyyyMMdd") & "',uphms='" & Date.Now.ToString("HHmmss") & "'"
-                strSQLc = " WHERE srycd='" & SqlText(strWCode) & "'"
+                strSQLc = " WHERE srycd='" & SqlText(strWCode) & "' AND hospnum='" & SqlText(strNowDrugHospnum) & "'"
             End If
             intRtn = basNpgsql.Execute_QueryNpgSQL2(strSQLa & strSQLb & strSQLc, 0)
             Put_DrugData = intRtn
@@ -144,12 +146,12 @@ Module basORCA_DrugInfo_Edit
 
             If blnWnew = True Then
                 strSQLa = "INSERT INTO tbl_med_image (hospnum,srycd,imagekbn,imagedata,opid,upymd)"
-                strSQLb = " Values ('1','" & SqlText(strWCode) & "','" & SqlText(strwImageKubun) & "','" & SqlText(strWImageData) & "','garrolio','" & Date.Today.ToString("yyyyMMdd") & "')"
+                strSQLb = " Values ('" & SqlText(strNowDrugHospnum) & "','" & SqlText(strWCode) & "','" & SqlText(strwImageKubun) & "','" & SqlText(strWImageData) & "','garrolio','" & Date.Today.ToString("yyyyMMdd") & "')"
                 strSQLc = ""
             Else
                 strSQLa = "UPDATE tbl_med_image"
                 strSQLb = " SET imagekbn='" & SqlText(strwImageKubun) & "',imagedata='" & SqlText(strWImageData) & "',opid='garrolio',upymd='" & Date.Today.ToString("yyyyMMdd") & "'"
-                strSQLc = " WHERE srycd='" & SqlText(strWCode) & "'"
+                strSQLc = " WHERE srycd='" & SqlText(strWCode) & "' AND hospnum='" & SqlText(strNowDrugHospnum) & "'"
             End If
 
             intRtn = basNpgsql.Execute_QueryNpgSQL2(strSQLa & strSQLb & strSQLc, 0)

@@ -19,6 +19,7 @@ Public Class frmDataEdit
         Dim strInitDir As String
         Dim strImagePath As String
         Dim strFileName As String
+        Dim rtnImage As Image
 
         sOFDFilter = "画像ファイル(*.jpg)|*.jpg" & "|" & _
                      "すべてのファイル(*.*)|*.*"
@@ -32,8 +33,11 @@ Public Class frmDataEdit
         If strImagePath.Length > 0 Then
             strFileName = Get_FileNameInFullPath(strImagePath)
             txtFileName.Text = strFileName
-            ' Image.FromFile keeps the chosen file open for as long as this image is in use.
+            ' Image.FromFile keeps the chosen file open for as long as this image is in use, so the
+            ' image it replaces is released.
+            rtnImage = pictDrug.Image
             pictDrug.Image = Image.FromFile(strImagePath)
+            If Not IsNothing(rtnImage) Then rtnImage.Dispose()
         Else
             Exit Sub
         End If

@@ -1,4 +1,8 @@
 Public Class frmIkkatuBunsyo
+    ' The target and search text used for the listed drugs, kept for the replacement.
+    Private strSearchTaisyo As String = ""
+    Private strSearchDoc As String = ""
+
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()
     End Sub
@@ -10,9 +14,9 @@ Public Class frmIkkatuBunsyo
 
         strFilter = "CSVファイル(*.csv)|*.csv|すべてのファイル(*.*)|*.*"
 
-        ' Export runs only after a search has filled the search grid; the file itself is written
-        ' from the results grid.
-        If dgvData.Rows.Count = 0 Then
+        ' Export runs only after a replacement has filled the results grid, which the file is
+        ' written from.
+        If dgvData2.Rows.Count = 0 Then
             Exit Sub
         End If
 
@@ -49,6 +53,8 @@ Public Class frmIkkatuBunsyo
             intFlag = 2
         End If
 
+        strSearchTaisyo = Me.cmbTaisyo.Text
+        strSearchDoc = Me.txtSDoc.Text
         intHensin = Set_Data(Me.cmbTaisyo.Text, Me.txtSDoc.Text, intFlag)
     End Sub
 
@@ -81,10 +87,9 @@ Public Class frmIkkatuBunsyo
                 Exit Sub
             End If
 
-            ' The column is chosen from the combo's current text, and the search text from
-            ' txtSDoc's current text, not from the values used when the grid was filled. Any value
-            ' other than "効能効果" writes to caution.
-            If Me.cmbTaisyo.Text = "効能効果" Then
+            ' The column and the search text are the ones used when the grid was filled, whatever
+            ' the combo and txtSDoc show now. Any value other than "効能効果" writes to caution.
+            If strSearchTaisyo = "効能効果" Then
                 strUDate = "effect"
             Else
                 strUDate = "caution"
@@ -102,7 +107,7 @@ Public Class frmIkkatuBunsyo
                 End With
 
                 '更新後の文章を作成
-                strAfterDoc = strAfterDoc.Replace(Me.txtSDoc.Text, Me.txtUpDoc.Text)
+                strAfterDoc = strAfterDoc.Replace(strSearchDoc, Me.txtUpDoc.Text)
 
                 ' The normal cursor is shown while a confirmation box may be open; the wait cursor
                 ' is set again before the next row or the update.
@@ -129,7 +134,7 @@ Public Class frmIkkatuBunsyo
 
                 ' Single quotes are doubled for the SQL literal, e.g. O'Neil becomes 'O''Neil'.
                 strUpdate = "UPDATE tbl_yakujyo Set " & strUDate & "='" & strAfterDoc.Replace("'", "''") & "'"
-                strWhere = " WHERE srycd='" & strCD.Replace("'", "''") & "'"
+                strWhere = " WHERE srycd='" & strCD.Replace("'", "''") & "' AND hospnum='" & dgvData.Rows(lngI).Tag.ToString.Replace("'", "''") & "'"
                 intRtn = Execute_QueryNpgSQL(strUpdate & strWhere, 0)
 
                 ' Only a return of 1 is recorded as success; anything else logs the Npgsql message
@@ -245,6 +250,8 @@ Public Class frmIkkatuBunsyo
                         .Rows.Add()
                         .Rows(intLineCnt).Cells(0).Value = NpgsqlDataRdr.Item("SRYCD").ToString.Trim()
                         .Rows(intLineCnt).Cells(1).Value = NpgsqlDataRdr.Item("DNAME").ToString.Trim()
+                        ' The hospital number goes with the row, so the update reaches only this row.
+                        .Rows(intLineCnt).Tag = NpgsqlDataRdr.Item("HOSPNUM").ToString
                         ' Cell 2 takes the same column that was searched, so it holds the text to
                         ' be replaced.
                         If strWWKubun = "効能効果" Then
@@ -264,6 +271,7 @@ Public Class frmIkkatuBunsyo
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             intRtn = -1
         End Try
 

@@ -42,7 +42,8 @@ Public Class frmIkkatuImage
 
     ''' <summary>
     ''' Replaces each drug's stored image with the "&lt;code&gt;.jpg" file from the chosen folder,
-    ''' one grid row per file. An exception ends the run, but updates and rows already done stay.
+    ''' one grid row per file. An exception ends the run with a message naming the file; updates
+    ''' and rows already done stay.
     ''' </summary>
     Private Sub cmdStart_Click(sender As Object, e As EventArgs) Handles cmdStart.Click
         Dim i As Integer
@@ -50,7 +51,7 @@ Public Class frmIkkatuImage
         Dim strMsg As String
         Dim strFolder As String
         Dim strFileNames() As String
-        Dim strFileNameOne As String
+        Dim strFileNameOne As String = ""
         Dim byteImage() As Byte
         Dim IC As New System.Drawing.ImageConverter
         Dim dgvIn As System.Windows.Forms.DataGridView
@@ -80,15 +81,18 @@ Public Class frmIkkatuImage
                     strFileNameOne = basNetKyoutuu.Get_FileNameInFullPath(strFileNames(i))
                     ' The file name without ".jpg" must equal the srycd of a drug, or Set_Data
                     ' finds no row.
-                    strNowDrugCode = strFileNameOne.Replace(".jpg", "")
+                    strNowDrugCode = IO.Path.GetFileNameWithoutExtension(strFileNameOne)
+                    ' The previous file's image is released once the next one is shown.
+                    imageOne = Me.pictDrug.Image
                     Me.pictDrug.Image = Image.FromFile(strFileNames(i))
+                    If imageOne IsNot Nothing Then imageOne.Dispose()
                     Me.lbCode.Text = strNowDrugCode
                     imageOne = Me.pictDrug.Image
                     byteImage = IC.ConvertTo(imageOne, GetType(Byte()))
                     ' The limit applies to the bytes ImageConverter produces, not the file on
                     ' disk. Base64 adds a third, so 500000 bytes become about 666668 characters.
                     If byteImage.Length > 500000 Then
-                        MessageBox.Show(strFolder & " は、画像のデータサイズが大き過ぎます。", "画像サイズ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        MessageBox.Show(strFileNameOne & " は、画像のデータサイズが大き過ぎます。", "画像サイズ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         strMsg = "画像サイズエラー 未処理"
                         lbName.Text = ""
                     Else
@@ -103,9 +107,9 @@ Public Class frmIkkatuImage
                             Else
                                 strNowDrugImage64 = Convert.ToBase64String(byteImage)
                                 intI = Update_ImageData(strNowDrugCode, strNowDrugImage64)
-                                ' Any result other than 1 is recorded with the last Npgsql error
-                                ' text.
-                                If intI = 1 Then
+                                ' Every hospital's row of the drug takes the file. No row updated
+                                ' is recorded with the last Npgsql error text.
+                                If intI > 0 Then
                                     strMsg = "正常終了"
                                 Else
                                     strMsg = "異常：" & basNpgsql.NpgsqlErrorMsg & " で未処理"
@@ -128,7 +132,7 @@ Public Class frmIkkatuImage
                 MessageBox.Show("対象ファイルの置換を完了しました。", "終了", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Catch ex As Exception
-
+            MessageBox.Show("エラー発生しました。" & strFileNameOne & vbCrLf & ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 

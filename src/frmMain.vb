@@ -41,6 +41,7 @@ Public Class frmMain
         strNowDrugFileName = dgv.Rows(i).Cells(4).Value.ToString
         strNowDrugImage64 = dgv.Rows(i).Cells(8).Value.ToString
         strNowDrugImageType = dgv.Rows(i).Cells(9).Value.ToString
+        strNowDrugHospnum = dgv.Rows(i).Tag.ToString
         dgv = Nothing
 
         ' An empty image string marks the image as new. Every text field empty marks the text
@@ -406,6 +407,8 @@ Public Class frmMain
                         .Rows(dgvRow).Cells(7).Value = NpgsqlDataRdr("MARK").ToString.Trim
                         .Rows(dgvRow).Cells(8).Value = NpgsqlDataRdr("imagedata").ToString.Trim
                         .Rows(dgvRow).Cells(9).Value = NpgsqlDataRdr("imagekbn").ToString.Trim
+                        ' The hospital goes with the row, so an edit reaches only that hospital's data.
+                        .Rows(dgvRow).Tag = NpgsqlDataRdr("HOSPNUM").ToString
                     Loop
                     .Visible = True
                 End With

@@ -10,6 +10,10 @@ Public Class BulkTests
         File.Delete(strCsv)
         Db.AddDrug("690000011", "テスト薬ケー", "テスト置換元の文章です。", SmallJpeg64(Color.Red))
         Db.AddDrug("690000012", "テスト薬エル", "前置き、テスト置換元です。", SmallJpeg64(Color.Red))
+        ' A second hospital keeps its own text for the same drug.
+        Db.Value("INSERT INTO tbl_tensu SELECT 2, srycd, name, kananame, taniname, yukoedymd FROM tbl_tensu WHERE srycd = @p0", "690000011")
+        Db.Value("INSERT INTO tbl_yakujyo (hospnum, srycd, effect, caution) VALUES (2, @p0, '第二病院のテスト置換元', '')", "690000011")
+        Db.Value("INSERT INTO tbl_med_image (hospnum, srycd) VALUES (2, @p0)", "690000011")
         Try
             Ui.Run(Sub()
                        StoreOrcaSettings()
@@ -20,9 +24,12 @@ Public Class BulkTests
                                b.txtSDoc.Text = "テスト置換元"
                                b.optKubun2.Checked = True
                                b.cmdSearch.PerformClick()
+                               ' What is replaced is what was searched, whatever the fields show at the start.
+                               b.cmbTaisyo.Text = "注意事項"
+                               b.txtSDoc.Text = "の"
                                b.txtUpDoc.Text = "置換後"
                                b.cmdStart.PerformClick()
-                               Assert.Equal({"正常終了", "正常終了"}, Results(b.dgvData2).OrderBy(Function(kv) kv.Key).Select(Function(kv) kv.Value))
+                               Assert.Equal({"正常終了", "正常終了", "正常終了"}, Column(b.dgvData2, 2))
                                b.cmdOUT.PerformClick()
                                b.cmdClose.PerformClick()
                            End Sub,
@@ -36,11 +43,12 @@ Public Class BulkTests
                            CloseMain(f)
                        End Using
                    End Sub)
-            Assert.Equal("置換後の文章です。", Db.Value("SELECT effect FROM tbl_yakujyo WHERE srycd = @p0", "690000011"))
+            Assert.Equal("置換後の文章です。|", Db.Value("SELECT effect || '|' || caution FROM tbl_yakujyo WHERE srycd = @p0 AND hospnum = 1", "690000011"))
+            Assert.Equal("第二病院の置換後", Db.Value("SELECT effect FROM tbl_yakujyo WHERE srycd = @p0 AND hospnum = 2", "690000011"))
             Assert.Equal("前置き、置換後です。", Db.Value("SELECT effect FROM tbl_yakujyo WHERE srycd = @p0", "690000012"))
             Dim rows As List(Of String()) = ReadCsv(strCsv)
             Assert.Equal({"コード", "名称", "結果"}, rows(0))
-            Assert.Equal(3, rows.Count)
+            Assert.Equal(4, rows.Count)
         Finally
             Db.RemoveDrug("690000011")
             Db.RemoveDrug("690000012")
@@ -108,6 +116,9 @@ Public Class BulkTests
         File.WriteAllBytes(Path.Combine(strFolder, "690000021.jpg"), Convert.FromBase64String(SmallJpeg64(Color.Blue)))
         File.WriteAllBytes(Path.Combine(strFolder, "999999998.jpg"), Convert.FromBase64String(SmallJpeg64(Color.Blue)))
         File.Move(NoiseJpeg("big.jpg"), Path.Combine(strFolder, "690000022.jpg"))
+        Dim strBad As String = TempPath("bad_images")
+        Directory.CreateDirectory(strBad)
+        File.WriteAllText(Path.Combine(strBad, "690000021.jpg"), "no picture")
         Db.AddDrug("690000021", "テスト薬オー", "効能", strOld)
         Db.AddDrug("690000022", "テスト薬ピー", "効能", strOld)
         Dim dicResults As Dictionary(Of String, String) = Nothing
@@ -123,6 +134,8 @@ Public Class BulkTests
                                dicResults = Results(p.dgvData)
                                strLargeName = p.dgvData.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value.ToString = "690000022").Cells(1).Value.ToString
                                p.cmdOut.PerformClick()
+                               p.txtForder.Text = strBad
+                               p.cmdStart.PerformClick()
                                p.cmdClose.PerformClick()
                            End Sub,
                            Sub(d) Reply(d, DialogResult.Yes),
@@ -133,11 +146,14 @@ Public Class BulkTests
                            End Sub,
                            Sub(d) Reply(d, DialogResult.OK),
                            Sub(d) ChooseFile(d, strCsv),
+                           Sub(d) Reply(d, DialogResult.OK),
+                           Sub(d) Reply(d, DialogResult.Yes),
                            Sub(d) Reply(d, DialogResult.OK))
                            Dim f As frmMain = StartMain(ans)
                            f.mnuIkkatuImage.PerformClick()
                            ans.Check()
                            Assert.Equal("画像サイズ", ans.Captions(3))
+                           Assert.Equal("エラー発生", ans.Captions.Last)
                            CloseMain(f)
                        End Using
                    End Sub)

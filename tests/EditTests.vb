@@ -88,8 +88,11 @@ Public Class EditTests
     End Function
 
     <Fact>
-    Public Sub Edit_TwiceWithColourOnlyAndNoPicture_SecondSaveUpdates()
+    Public Sub Edit_TwiceWithColourOnlyAndNoPicture_SecondSaveUpdates_OtherHospitalKept()
         Db.AddDrug("690000004", "テスト薬ディー")
+        ' Another hospital's row of the same drug, listed after it, keeps its own colour.
+        Db.Value("INSERT INTO tbl_tensu SELECT 2, srycd, name, kananame || 'ン', taniname, yukoedymd FROM tbl_tensu WHERE srycd = @p0", "690000004")
+        Db.Value("INSERT INTO tbl_yakujyo (hospnum, srycd, color) VALUES (2, @p0, '緑')", "690000004")
         Try
             Ui.Run(Sub()
                        StoreOrcaSettings()
@@ -103,7 +106,7 @@ Public Class EditTests
                            CloseMain(f)
                        End Using
                    End Sub)
-            Assert.Equal("1|青", Db.Value("SELECT count(*) || '|' || max(color) FROM tbl_yakujyo WHERE srycd = @p0", "690000004"))
+            Assert.Equal("1青,2緑", Db.Value("SELECT string_agg(hospnum || color, ',' ORDER BY hospnum) FROM tbl_yakujyo WHERE srycd = @p0", "690000004"))
             Assert.Equal("0", Db.Value("SELECT count(*) FROM tbl_med_image WHERE srycd = @p0", "690000004"))
         Finally
             Db.RemoveDrug("690000004")
