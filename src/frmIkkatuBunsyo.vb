@@ -64,9 +64,9 @@ Public Class frmIkkatuBunsyo
         Dim lngRow As Integer
         Dim strErrFlag As String
         Dim strCD As String
-        Dim strPartsKubun As String
+        Dim strDrugName As String
         Dim strAfterDoc As String
-        Dim strUDate As String
+        Dim strUpdateColumn As String
         Dim strWhere As String
         Dim strUpdate As String
         Dim intRtn As Integer
@@ -90,9 +90,9 @@ Public Class frmIkkatuBunsyo
             ' The column and the search text are the ones used when the grid was filled, whatever
             ' the combo and txtSDoc show now. Any value other than "効能効果" writes to caution.
             If strSearchTaisyo = "効能効果" Then
-                strUDate = "effect"
+                strUpdateColumn = "effect"
             Else
-                strUDate = "caution"
+                strUpdateColumn = "caution"
             End If
 
             Cursor.Current = Cursors.WaitCursor
@@ -102,7 +102,7 @@ Public Class frmIkkatuBunsyo
             For lngI = 0 To lngCnt
                 With dgvData
                     strCD = .Rows(lngI).Cells(0).Value.ToString()
-                    strPartsKubun = .Rows(lngI).Cells(1).Value.ToString()
+                    strDrugName = .Rows(lngI).Cells(1).Value.ToString()
                     strAfterDoc = .Rows(lngI).Cells(2).Value.ToString()
                 End With
 
@@ -114,7 +114,7 @@ Public Class frmIkkatuBunsyo
                 Cursor.Current = Cursors.Default
 
                 If chkManual.Checked = True Then
-                    If MessageBox.Show(strPartsKubun & "のデータを置換しますか？", "処理確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                    If MessageBox.Show(strDrugName & "のデータを置換しますか？", "処理確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                         strErrFlag = "手動スキップ 未処理"
                         With dgvData2
                             ' The index is read before Add; the grid has no new-row placeholder,
@@ -122,7 +122,7 @@ Public Class frmIkkatuBunsyo
                             lngRow = .Rows.Count
                             .Rows.Add()
                             .Rows(lngRow).Cells(0).Value = strCD
-                            .Rows(lngRow).Cells(1).Value = strPartsKubun
+                            .Rows(lngRow).Cells(1).Value = strDrugName
                             .Rows(lngRow).Cells(2).Value = strErrFlag
                         End With
                         Cursor.Current = Cursors.WaitCursor
@@ -133,7 +133,7 @@ Public Class frmIkkatuBunsyo
                 Cursor.Current = Cursors.WaitCursor
 
                 ' Single quotes are doubled for the SQL literal, e.g. O'Neil becomes 'O''Neil'.
-                strUpdate = "UPDATE tbl_yakujyo Set " & strUDate & "='" & strAfterDoc.Replace("'", "''") & "'"
+                strUpdate = "UPDATE tbl_yakujyo Set " & strUpdateColumn & "='" & strAfterDoc.Replace("'", "''") & "'"
                 strWhere = " WHERE srycd='" & strCD.Replace("'", "''") & "' AND hospnum='" & dgvData.Rows(lngI).Tag.ToString.Replace("'", "''") & "'"
                 intRtn = Execute_QueryNpgSQL(strUpdate & strWhere, 0)
 
@@ -149,7 +149,7 @@ Public Class frmIkkatuBunsyo
                     lngRow = .Rows.Count
                     .Rows.Add()
                     .Rows(lngRow).Cells(0).Value = strCD
-                    .Rows(lngRow).Cells(1).Value = strPartsKubun
+                    .Rows(lngRow).Cells(1).Value = strDrugName
                     .Rows(lngRow).Cells(2).Value = strErrFlag
                 End With
             Next
@@ -175,7 +175,7 @@ Public Class frmIkkatuBunsyo
     Private Function Set_Data(ByVal strWWKubun As String, ByVal strWWData As String, ByVal intWWFlag As Integer) As Integer
         Dim strWhere As String
         Dim strSelect As String
-        Dim strOrderBy As String
+        Dim strFrom As String
         Dim intRtn As Integer
         Dim intLineCnt As Integer
         Dim intRow As Integer
@@ -192,7 +192,7 @@ Public Class frmIkkatuBunsyo
             strSelect = "SELECT tbl_yakujyo.*,tbl_tensu.name AS dname"
             ' The inner join on tbl_med_image means a drug is listed only if it also has a row
             ' there, matched on hospnum and srycd.
-            strOrderBy = " FROM (tbl_tensu INNER JOIN tbl_yakujyo ON (tbl_tensu.hospnum = tbl_yakujyo.hospnum) AND (tbl_tensu.srycd = tbl_yakujyo.srycd)) INNER JOIN tbl_med_image ON (tbl_yakujyo.hospnum = tbl_med_image.hospnum) AND (tbl_yakujyo.srycd = tbl_med_image.srycd)"
+            strFrom = " FROM (tbl_tensu INNER JOIN tbl_yakujyo ON (tbl_tensu.hospnum = tbl_yakujyo.hospnum) AND (tbl_tensu.srycd = tbl_yakujyo.srycd)) INNER JOIN tbl_med_image ON (tbl_yakujyo.hospnum = tbl_med_image.hospnum) AND (tbl_yakujyo.srycd = tbl_med_image.srycd)"
             ' Quotes are doubled before the text is placed inside the LIKE literal.
             strWWData = strWWData.Replace("'", "''")
             If strWWKubun = "効能効果" Then
@@ -234,7 +234,7 @@ Public Class frmIkkatuBunsyo
                 .Visible = True
             End With
 
-            intRtn = Execute_QueryNpgSQL(strSelect & strOrderBy & strWhere, 1)
+            intRtn = Execute_QueryNpgSQL(strSelect & strFrom & strWhere, 1)
             Cursor.Current = Cursors.WaitCursor
 
             If NpgsqlDataRdr IsNot Nothing AndAlso NpgsqlDataRdr.HasRows Then

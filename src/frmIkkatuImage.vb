@@ -47,7 +47,7 @@ Public Class frmIkkatuImage
     ''' </summary>
     Private Sub cmdStart_Click(sender As Object, e As EventArgs) Handles cmdStart.Click
         Dim i As Integer
-        Dim intI As Integer = 0
+        Dim intRtn As Integer = 0
         Dim strMsg As String
         Dim strFolder As String
         Dim strFileNames() As String
@@ -55,7 +55,7 @@ Public Class frmIkkatuImage
         Dim byteImage() As Byte
         Dim IC As New System.Drawing.ImageConverter
         Dim dgvIn As System.Windows.Forms.DataGridView
-        Dim intG As Integer
+        Dim intRow As Integer
         Dim imageOne As Image
 
         Try
@@ -98,18 +98,18 @@ Public Class frmIkkatuImage
                     Else
                         ' This must run before the prompt, because it fills lbName and shows the
                         ' old image in pictDrug2. Only 0 means an existing image row was found.
-                        intI = Set_Data(strNowDrugCode)
-                        If intI = 0 Then
+                        intRtn = Set_Data(strNowDrugCode)
+                        If intRtn = 0 Then
                             ' AndAlso means the prompt appears only in manual mode. Otherwise
                             ' every found drug is replaced.
                             If Me.chkManual.Checked = True AndAlso MessageBox.Show(Me.lbName.Text & "の画像を置換しますか？", "処理確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                                 strMsg = "手動スキップ 未処理"
                             Else
                                 strNowDrugImage64 = Convert.ToBase64String(byteImage)
-                                intI = Update_ImageData(strNowDrugCode, strNowDrugImage64)
+                                intRtn = Update_ImageData(strNowDrugCode, strNowDrugImage64)
                                 ' Every hospital's row of the drug takes the file. No row updated
                                 ' is recorded with the last Npgsql error text.
-                                If intI > 0 Then
+                                If intRtn > 0 Then
                                     strMsg = "正常終了"
                                 Else
                                     strMsg = "異常：" & basNpgsql.NpgsqlErrorMsg & " で未処理"
@@ -122,11 +122,11 @@ Public Class frmIkkatuImage
                     ' A row is added for every file, including skipped ones, so the grid accounts
                     ' for the whole folder.
                     With dgvData
-                        intG = .Rows.Count
+                        intRow = .Rows.Count
                         .Rows.Add()
-                        .Rows(intG).Cells(0).Value = strNowDrugCode
-                        .Rows(intG).Cells(1).Value = Me.lbName.Text
-                        .Rows(intG).Cells(2).Value = strMsg
+                        .Rows(intRow).Cells(0).Value = strNowDrugCode
+                        .Rows(intRow).Cells(1).Value = Me.lbName.Text
+                        .Rows(intRow).Cells(2).Value = strMsg
                     End With
                 Next
                 MessageBox.Show("対象ファイルの置換を完了しました。", "終了", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -155,7 +155,7 @@ Public Class frmIkkatuImage
     Private Function Set_Data(ByVal strWWCode As String) As Integer
         Dim i As Integer
         Dim strSQL As String
-        Dim strTmp As String
+        Dim strImage64 As String
         Dim strCols As String
         Dim strFrom As String
         Dim strWhere As String
@@ -189,10 +189,10 @@ Public Class frmIkkatuImage
                 ' If several rows match, the last row's name and image are the ones left shown.
                 Do While NpgsqlDataRdr.Read()
                     lbName.Text = NpgsqlDataRdr("NAME").ToString.Trim()
-                    strTmp = NpgsqlDataRdr("imagedata").ToString.Trim()
+                    strImage64 = NpgsqlDataRdr("imagedata").ToString.Trim()
                     ' An empty imagedata leaves pictDrug2 cleared.
-                    If strTmp.Length > 0 Then
-                        byteImage = Convert.FromBase64String(strTmp)
+                    If strImage64.Length > 0 Then
+                        byteImage = Convert.FromBase64String(strImage64)
                         imageOne = CType(IC.ConvertFrom(byteImage), Image)
                         Me.pictDrug2.Image = imageOne
                     End If
