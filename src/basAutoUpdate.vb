@@ -47,10 +47,8 @@ Module basAutoUpdate
         Dim App_Version As String
         Dim ret1 As Integer
         Dim ret2 As Integer
-        Dim Send_Web_Msg As String
         Dim Receive_Web_Msg As String
 
-        Send_Web_Msg = ""
         Receive_Web_Msg = ""
         App_Version = String.Format("Ver-{0}", My.Application.Info.Version.ToString)
         Receive_Version = ""

@@ -51,13 +51,11 @@ Public Class frmDataEdit
         Dim retInt2 As Integer
         Dim IntRtn As Integer
         Dim strImageType As String
-        Dim strImage64 As String
         Dim rtnImage As Image
         Dim c As ImageConverter
         Dim rtnData() As Byte
 
         strImageType = ""
-        strImage64 = ""
         c = New ImageConverter
         IntRtn = 0
 

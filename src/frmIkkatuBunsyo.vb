@@ -178,12 +178,9 @@ Public Class frmIkkatuBunsyo
         Dim strFrom As String
         Dim intRtn As Integer
         Dim intLineCnt As Integer
-        Dim intRow As Integer
         Dim intCnt As Integer
 
         intLineCnt = 0          '出力行数
-        intRow = 0              '表示行数
-        Dim icConverter As New ImageConverter
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -241,7 +238,6 @@ Public Class frmIkkatuBunsyo
                 ' Starting at -1 makes the first Add land at index 0, keeping intLineCnt equal to
                 ' the row just added.
                 intLineCnt = -1
-                intRow = 0
 
                 With dgvData
                     .Visible = False

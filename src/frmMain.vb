@@ -354,18 +354,10 @@ Public Class frmMain
     ''' </summary>
     Private Function Set_Data(ByVal strWSQL As String) As Integer
         Set_Data = -1
-        Dim i As Integer
 
         'データベースより読込
         Dim dgvRow As Integer = 0
-        Dim dgvCol As Integer = 0
         Dim j As Integer = 0
-        Dim a As Integer = 0
-        Dim strDrugCode As String = ""
-        Dim strDrugName As String = ""
-
-        i = 0
-        a = 0
 
         Try
             Cursor.Current = Cursors.WaitCursor
@@ -389,7 +381,6 @@ Public Class frmMain
 
             If NpgsqlDataRdr IsNot Nothing AndAlso NpgsqlDataRdr.HasRows = True Then
                 dgvRow = -1
-                dgvCol = 0
                 With dgvData
                     .Visible = False
                     ' Fields are read by name, not by their SELECT position, and then placed into
