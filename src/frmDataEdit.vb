@@ -51,7 +51,6 @@ Public Class frmDataEdit
         Dim retInt2 As Integer
         Dim IntRtn As Integer
         Dim strImageType As String
-        Dim rtnImage As Image
         Dim c As ImageConverter
         Dim rtnData() As Byte
 
@@ -74,8 +73,7 @@ Public Class frmDataEdit
         strNowDrugImageType = strImageType
         '画像
         If Not IsNothing(pictDrug.Image) Then
-            rtnImage = pictDrug.Image
-            rtnData = CType(c.ConvertTo(rtnImage, GetType(Byte())), Byte())
+            rtnData = CType(c.ConvertTo(pictDrug.Image, GetType(Byte())), Byte())
             ' The size limit is checked before the database is opened, so an oversized picture
             ' leaves the database untouched. The strNowDrug fields above have already taken the
             ' screen values by then. The limit counts the bytes ImageConverter produces, which can
@@ -149,7 +147,6 @@ Public Class frmDataEdit
         '初期処理
         Dim c As ImageConverter
         c = New ImageConverter
-        Dim rtnImage As Image
 
         Me.Icon = My.Forms.frmMain.Icon
         'キーコード
@@ -172,8 +169,7 @@ Public Class frmDataEdit
         If strNowDrugImage64.Length > 0 Then
             Dim byImage() As Byte
             byImage = Convert.FromBase64String(strNowDrugImage64)
-            rtnImage = CType(c.ConvertFrom(byImage), Image)
-            pictDrug.Image = rtnImage
+            pictDrug.Image = CType(c.ConvertFrom(byImage), Image)
         End If
 
         ' Type codes other than 1, 2 or 3 leave the combo showing its default text.

@@ -54,7 +54,6 @@ Public Class frmIkkatuImage
         Dim strFileNameOne As String = ""
         Dim byteImage() As Byte
         Dim IC As New System.Drawing.ImageConverter
-        Dim dgvIn As System.Windows.Forms.DataGridView
         Dim intRow As Integer
         Dim imageOne As Image
 
@@ -62,17 +61,15 @@ Public Class frmIkkatuImage
             ' An empty folder exits without any message.
             If (Me.txtForder.Text.Length = 0) Then Exit Sub
             If (MessageBox.Show("画像データを一括で置換しますか？", "開始確認", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.No) Then Exit Sub
-            dgvIn = Me.dgvData
-            dgvIn.Visible = False
-            If dgvIn.Rows.Count > 0 Then
+            Me.dgvData.Visible = False
+            If Me.dgvData.Rows.Count > 0 Then
                 ' The For bound is read once, so removing row 0 that many times empties the grid.
                 ' Hiding it first avoids a redraw for each removal.
-                For i = 1 To dgvIn.Rows.Count
-                    dgvIn.Rows.RemoveAt(0)
+                For i = 1 To Me.dgvData.Rows.Count
+                    Me.dgvData.Rows.RemoveAt(0)
                 Next
             End If
-            dgvIn.Visible = True
-            dgvIn = Nothing
+            Me.dgvData.Visible = True
             'ファイルの検索
             strFolder = Me.txtForder.Text
             strFileNames = IO.Directory.GetFiles(strFolder, "*.jpg", IO.SearchOption.TopDirectoryOnly)
@@ -87,8 +84,7 @@ Public Class frmIkkatuImage
                     Me.pictDrug.Image = Image.FromFile(strFileNames(i))
                     If imageOne IsNot Nothing Then imageOne.Dispose()
                     Me.lbCode.Text = strNowDrugCode
-                    imageOne = Me.pictDrug.Image
-                    byteImage = IC.ConvertTo(imageOne, GetType(Byte()))
+                    byteImage = IC.ConvertTo(Me.pictDrug.Image, GetType(Byte()))
                     ' The limit applies to the bytes ImageConverter produces, not the file on
                     ' disk. Base64 adds a third, so 500000 bytes become about 666668 characters.
                     If byteImage.Length > 500000 Then
@@ -161,7 +157,6 @@ Public Class frmIkkatuImage
         Dim strWhere As String
         Dim byteImage() As Byte
         Dim IC As New System.Drawing.ImageConverter
-        Dim imageOne As Image
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -193,8 +188,7 @@ Public Class frmIkkatuImage
                     ' An empty imagedata leaves pictDrug2 cleared.
                     If strImage64.Length > 0 Then
                         byteImage = Convert.FromBase64String(strImage64)
-                        imageOne = CType(IC.ConvertFrom(byteImage), Image)
-                        Me.pictDrug2.Image = imageOne
+                        Me.pictDrug2.Image = CType(IC.ConvertFrom(byteImage), Image)
                     End If
                 Loop
                 ' データリーダーを閉じることを忘れずに！！！

@@ -19,30 +19,25 @@ Public Class frmMain
         ' Passes the selected row to frmDataEdit through the shared strNowDrug* values. It then
         ' writes the edited values back into the same row.
         Dim i As Integer
-        Dim dgv As DataGridView
-        Dim dgvPoint As Point
         ' The grid does not allow user-added rows, so a count of zero means no search result is
         ' shown.
         If dgvData.Rows.Count = 0 Then Exit Sub
 
-        dgv = dgvData
-        dgvPoint = dgv.CurrentCellAddress
-        i = dgvPoint.Y
+        i = dgvData.CurrentCellAddress.Y
 
         ' The grid order differs from the variable order. Effect is in cell 2, caution in 3, file
         ' name in 4, colour, shape and mark in 5 to 7, image data in 8 and image type in 9.
-        strNowDrugCode = dgv.Rows(i).Cells(0).Value.ToString
-        strNowDrugName = dgv.Rows(i).Cells(1).Value.ToString
-        strNowDrugKono = dgv.Rows(i).Cells(2).Value.ToString
-        strNowDrugColor = dgv.Rows(i).Cells(5).Value.ToString
-        strNowDrugType = dgv.Rows(i).Cells(6).Value.ToString
-        strNowDrugKigo = dgv.Rows(i).Cells(7).Value.ToString
-        strNowDrugCaution = dgv.Rows(i).Cells(3).Value.ToString
-        strNowDrugFileName = dgv.Rows(i).Cells(4).Value.ToString
-        strNowDrugImage64 = dgv.Rows(i).Cells(8).Value.ToString
-        strNowDrugImageType = dgv.Rows(i).Cells(9).Value.ToString
-        strNowDrugHospnum = dgv.Rows(i).Tag.ToString
-        dgv = Nothing
+        strNowDrugCode = dgvData.Rows(i).Cells(0).Value.ToString
+        strNowDrugName = dgvData.Rows(i).Cells(1).Value.ToString
+        strNowDrugKono = dgvData.Rows(i).Cells(2).Value.ToString
+        strNowDrugColor = dgvData.Rows(i).Cells(5).Value.ToString
+        strNowDrugType = dgvData.Rows(i).Cells(6).Value.ToString
+        strNowDrugKigo = dgvData.Rows(i).Cells(7).Value.ToString
+        strNowDrugCaution = dgvData.Rows(i).Cells(3).Value.ToString
+        strNowDrugFileName = dgvData.Rows(i).Cells(4).Value.ToString
+        strNowDrugImage64 = dgvData.Rows(i).Cells(8).Value.ToString
+        strNowDrugImageType = dgvData.Rows(i).Cells(9).Value.ToString
+        strNowDrugHospnum = dgvData.Rows(i).Tag.ToString
 
         ' An empty image string marks the image as new. Every text field empty marks the text
         ' record as new.
@@ -66,21 +61,18 @@ Public Class frmMain
 
         ' The current row is read again after the modal dialog, and the values are written to that
         ' row.
-        dgv = dgvData
-        dgvPoint = dgv.CurrentCellAddress
-        i = dgvPoint.Y
+        i = dgvData.CurrentCellAddress.Y
 
-        dgv.Rows(i).Cells(0).Value = strNowDrugCode
-        dgv.Rows(i).Cells(1).Value = strNowDrugName
-        dgv.Rows(i).Cells(2).Value = strNowDrugKono
-        dgv.Rows(i).Cells(5).Value = strNowDrugColor
-        dgv.Rows(i).Cells(6).Value = strNowDrugType
-        dgv.Rows(i).Cells(7).Value = strNowDrugKigo
-        dgv.Rows(i).Cells(3).Value = strNowDrugCaution
-        dgv.Rows(i).Cells(4).Value = strNowDrugFileName
-        dgv.Rows(i).Cells(8).Value = strNowDrugImage64
-        dgv.Rows(i).Cells(9).Value = strNowDrugImageType
-        dgv = Nothing
+        dgvData.Rows(i).Cells(0).Value = strNowDrugCode
+        dgvData.Rows(i).Cells(1).Value = strNowDrugName
+        dgvData.Rows(i).Cells(2).Value = strNowDrugKono
+        dgvData.Rows(i).Cells(5).Value = strNowDrugColor
+        dgvData.Rows(i).Cells(6).Value = strNowDrugType
+        dgvData.Rows(i).Cells(7).Value = strNowDrugKigo
+        dgvData.Rows(i).Cells(3).Value = strNowDrugCaution
+        dgvData.Rows(i).Cells(4).Value = strNowDrugFileName
+        dgvData.Rows(i).Cells(8).Value = strNowDrugImage64
+        dgvData.Rows(i).Cells(9).Value = strNowDrugImageType
 
     End Sub
 
