@@ -19,7 +19,7 @@ Public Class frmDataEdit
         Dim strInitDir As String
         Dim strImagePath As String
         Dim strFileName As String
-        Dim rtnImage As Image
+        Dim imageOld As Image
 
         sOFDFilter = "画像ファイル(*.jpg)|*.jpg" & "|" & _
                      "すべてのファイル(*.*)|*.*"
@@ -35,9 +35,9 @@ Public Class frmDataEdit
             txtFileName.Text = strFileName
             ' Image.FromFile keeps the chosen file open for as long as this image is in use, so the
             ' image it replaces is released.
-            rtnImage = pictDrug.Image
+            imageOld = pictDrug.Image
             pictDrug.Image = Image.FromFile(strImagePath)
-            If Not IsNothing(rtnImage) Then rtnImage.Dispose()
+            If Not IsNothing(imageOld) Then imageOld.Dispose()
         Else
             Exit Sub
         End If

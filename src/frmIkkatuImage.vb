@@ -55,7 +55,7 @@ Public Class frmIkkatuImage
         Dim byteImage() As Byte
         Dim IC As New System.Drawing.ImageConverter
         Dim intRow As Integer
-        Dim imageOne As Image
+        Dim imageOld As Image
 
         Try
             ' An empty folder exits without any message.
@@ -80,9 +80,9 @@ Public Class frmIkkatuImage
                     ' finds no row.
                     strNowDrugCode = IO.Path.GetFileNameWithoutExtension(strFileNameOne)
                     ' The previous file's image is released once the next one is shown.
-                    imageOne = Me.pictDrug.Image
+                    imageOld = Me.pictDrug.Image
                     Me.pictDrug.Image = Image.FromFile(strFileNames(i))
-                    If imageOne IsNot Nothing Then imageOne.Dispose()
+                    If imageOld IsNot Nothing Then imageOld.Dispose()
                     Me.lbCode.Text = strNowDrugCode
                     byteImage = IC.ConvertTo(Me.pictDrug.Image, GetType(Byte()))
                     ' The limit applies to the bytes ImageConverter produces, not the file on
